@@ -1,0 +1,87 @@
+Imports System.IO
+Imports System.Globalization
+
+Public Class Form1
+    Friend fn As String
+    Friend Port As Integer
+
+
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Receiver.ShutDown()
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim bPortFound As Boolean = False
+        Dim Dlg1 As New Dialog1
+        'parse the command line and retrieve the port argument
+        While bPortFound = False
+            If My.Application.CommandLineArgs.Count <> 1 Then
+                Try
+                    Dlg1.ShowDialog()
+                    Port = CType(Dlg1.txtUdpPort.Text, Integer)
+                    bPortFound = True
+                Catch ex As Exception
+                    bPortFound = False
+                    Beep()
+                End Try
+            Else
+                Try
+                    Port = CType(My.Application.CommandLineArgs.Item(0), Integer)
+                    bPortFound = True
+                Catch ex As Exception
+                    bPortFound = False
+                    Beep()
+                End Try
+
+            End If
+        End While
+
+
+        'now setup the UI and file writer
+        lblSettingsFile.Text = "Listening on UDP Port " & Port.ToString
+
+        'add the trailing \ to the temp directory if it is missing,
+        'otherwise the filename would not be inside the directory
+        fn = My.Computer.FileSystem.SpecialDirectories.Temp
+        If fn.Substring(fn.Length - 1, 1) <> "\" Then
+            fn = fn & "\"
+        End If
+        fn = fn & "tenEcmCsvLogger_" & Port.ToString & ".csv"
+        Label1.Text = "Writing Records to: " & fn
+
+        tmrStartup.Start()
+    End Sub
+
+    Private Sub tmrStartup_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrStartup.Tick
+        tmrStartup.Stop()
+        ' Started from the timer rather than in Load so the form is on screen before listening
+        ' begins.
+        Receiver = New tenEcmReceive(Port)
+    End Sub
+    Friend WithEvents Receiver As tenEcmReceive
+
+    Private Sub ProcessPackets(ByVal p As String) Handles Receiver.PacketReceived
+        ListBox1.Items.Add(p)
+        ' The oldest entry is at index 0, so the list keeps the last ten.
+        If ListBox1.Items.Count > 10 Then
+            ListBox1.Items.RemoveAt(0)
+        End If
+        LogPacket(p)
+    End Sub
+
+    Private Sub LogPacket(ByVal s As String)
+        Dim dt As DateTime
+        ' Records shorter than 24 characters, or whose 14 characters from index 10 are not a valid
+        ' MMddyyyyHHmmss time, are shown in the list but not written to the file.
+        If s Is Nothing OrElse s.Length < 24 OrElse Not DateTime.TryParseExact(s.Substring(10, 14), "MMddyyyyHHmmss", CultureInfo.InvariantCulture, DateTimeStyles.None, dt) Then
+            Return
+        End If
+        ' The file is opened and closed for each record, so each line reaches disk at once and
+        ' earlier runs on the same port are appended to.
+        Dim writer As TextWriter = File.AppendText(fn)
+        writer.WriteLine(dt.ToString & "," & s)
+        writer.Flush()
+        writer.Close()
+    End Sub
+
+End Class
