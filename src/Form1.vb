@@ -4,6 +4,27 @@ Imports System.Globalization
 Public Class Form1
     Friend fn As String
     Friend Port As Integer
+    Friend DebugFn As String
+    Friend Ecms(4) As Ecm
+
+    Public Sub New()
+        InitializeComponent()
+        ' My.Settings.EcmEnabled holds one "1" or "0" per ECM, ECM 1 first. An ECM with no flag
+        ' there, as after Mono saves a setting that was never set as empty, stays enabled.
+        For i As Integer = 0 To 4
+            Ecms(i) = New Ecm
+            Ecms(i).Enabled = Mid(My.Settings.EcmEnabled, i + 1, 1) <> "0"
+        Next
+    End Sub
+
+    Friend Sub SaveEcmSettings()
+        Dim flags As String = ""
+        For i As Integer = 0 To 4
+            flags = flags & If(Ecms(i).Enabled, "1", "0")
+        Next
+        My.Settings.EcmEnabled = flags
+        My.Settings.Save()
+    End Sub
 
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -46,6 +67,7 @@ Public Class Form1
         If fn.Substring(fn.Length - 1, 1) <> "\" Then
             fn = fn & "\"
         End If
+        DebugFn = fn & "tenEcmCsvLogger_" & Port.ToString & "_debug.txt"
         fn = fn & "tenEcmCsvLogger_" & Port.ToString & ".csv"
         Label1.Text = "Writing Records to: " & fn
 
@@ -61,12 +83,19 @@ Public Class Form1
     Friend WithEvents Receiver As tenEcmReceive
 
     Private Sub ProcessPackets(ByVal p As String) Handles Receiver.PacketReceived
+        tenLog(p)
+        LogPacket(p)
+    End Sub
+
+    Friend Sub tenLog(ByVal p As String)
         ListBox1.Items.Add(p)
         ' The oldest entry is at index 0, so the list keeps the last ten.
         If ListBox1.Items.Count > 10 Then
             ListBox1.Items.RemoveAt(0)
         End If
-        LogPacket(p)
+        If My.Settings.DebugOn Then
+            My.Computer.FileSystem.WriteAllText(DebugFn, DateTime.Now.ToString & " " & p & vbCrLf, True)
+        End If
     End Sub
 
     Private Sub LogPacket(ByVal s As String)
