@@ -33,10 +33,12 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim bPortFound As Boolean = False
+        Dim bArgFailed As Boolean = False
         Dim Dlg1 As New Dialog1
         'parse the command line and retrieve the port argument
         While bPortFound = False
-            If My.Application.CommandLineArgs.Count <> 1 Then
+            ' A port argument that is not a number falls back to the dialog after the beep.
+            If My.Application.CommandLineArgs.Count <> 1 OrElse bArgFailed Then
                 Try
                     Dlg1.ShowDialog()
                     Port = CType(Dlg1.txtUdpPort.Text, Integer)
@@ -51,6 +53,7 @@ Public Class Form1
                     bPortFound = True
                 Catch ex As Exception
                     bPortFound = False
+                    bArgFailed = True
                     Beep()
                 End Try
 
@@ -87,7 +90,7 @@ Public Class Form1
         LogPacket(p)
     End Sub
 
-    Friend Sub tenLog(ByVal p As String)
+    Friend Sub tenLog(ByVal p As String) Handles Receiver.ReceiveError
         ListBox1.Items.Add(p)
         ' The oldest entry is at index 0, so the list keeps the last ten.
         If ListBox1.Items.Count > 10 Then
