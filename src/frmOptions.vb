@@ -18,6 +18,12 @@ Public Class frmOptions
 
     Private Sub btnSavePort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSavePort.Click
 
+        ' A port that is not a number is not saved, and the dialog stays open.
+        If Not IsNumeric(txtUdpPort.Text) Then
+            Beep()
+            Return
+        End If
+
         My.Settings.UdpPort = CInt(txtUdpPort.Text)
         My.Settings.Save()
 
@@ -42,9 +48,9 @@ Public Class frmOptions
 
     Private Sub btnSaveReceiveTimeout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveReceiveTimeout.Click
 
-        ' Values below 15 are not saved. The box is reset to 15, the error is logged, and the
-        ' dialog stays open.
-        If CInt(txtReceiveTimeout.Text) >= 15 Then
+        ' Values below 15, or that are not a number, are not saved. The box is reset to 15, the
+        ' error is logged, and the dialog stays open.
+        If IsNumeric(txtReceiveTimeout.Text) AndAlso CInt(txtReceiveTimeout.Text) >= 15 Then
             My.Settings.ReceiveTimeout = CInt(txtReceiveTimeout.Text)
             My.Settings.Save()
 
@@ -144,6 +150,11 @@ Public Class frmOptions
     Private Sub btnSaveInterval_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveInterval.Click
 
         ' Unlike the other Save buttons, this keeps the dialog open and asks for no restart.
+        ' An interval that is not a number is not saved.
+        If Not IsNumeric(txtWriteInterval.Text) Then
+            Beep()
+            Return
+        End If
         My.Settings.CsvWriteInterval = CInt(txtWriteInterval.Text)
         My.Settings.Save()
 

@@ -54,6 +54,23 @@ Public Class frmOptionsTests
     End Sub
 
     <Fact>
+    Public Sub PortTimeoutAndIntervalThatAreNotNumbersAreNotSaved()
+        Options.txtUdpPort.Text = "abc"
+        Options.txtReceiveTimeout.Text = ""
+        Options.txtWriteInterval.Text = "abc"
+        Assert.Null(ClickAndAnswer(Options.btnSavePort))
+        Assert.Null(ClickAndAnswer(Options.btnSaveReceiveTimeout))
+        Assert.Equal("15", Options.txtReceiveTimeout.Text)
+        Assert.Equal("Options Error.  Receive timeout must be at least 15", Options.Mainform.ListBox1.Items(0))
+        Assert.Null(ClickAndAnswer(Options.btnSaveInterval))
+        Assert.True(Options.Visible)
+        Assert.False(Options.Mainform.IsDisposed)
+        Settings.Reload()
+        Assert.Equal(5000, Settings.UdpPort)
+        Assert.Equal(60, Settings.CsvWriteInterval)
+    End Sub
+
+    <Fact>
     Public Sub PortInterfaceTimeoutAndLocationSaveHideAndCloseMainform()
         Options.txtUdpPort.Text = "5005"
         Options.cboNetworkInterfaces.SelectedIndex = 0
