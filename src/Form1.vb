@@ -28,7 +28,8 @@ Public Class Form1
 
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Receiver.ShutDown()
+        ' The startup timer may not have created the Receiver yet.
+        If Receiver IsNot Nothing Then Receiver.ShutDown()
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

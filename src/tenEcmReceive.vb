@@ -32,7 +32,8 @@ Public Class tenEcmReceive
         _ShuttingDown = True
         t.Join(20000)
 
-        aUdpClient.Close()
+        ' A port that IPEndPoint refuses leaves the Listener without a client.
+        If aUdpClient IsNot Nothing Then aUdpClient.Close()
         aUdpClient = Nothing
         aEndPoint = Nothing
 
@@ -114,8 +115,10 @@ Public Class tenEcmReceive
                             Exit While                               'If we have shut down a go of the thread then exit disposing the closing UdpClient
                         End If
                     End Try
-                    ' Socket errors in setup, such as Bind, close the client and retry the whole
-                    ' setup after 3 seconds.
+                    ' Socket errors in setup, such as Bind, are reported, close the client and retry
+                    ' the whole setup after 3 seconds.
+                    ErrorMessage = "Listener Socket Error= " & ex2.SocketErrorCode.ToString
+                    AsynOp.Post(AddressOf Me.ErrorCallback, ErrorMessage)
                     System.Threading.Thread.Sleep(3000)               'lets wait for a bit before we try again
                 End If
 
