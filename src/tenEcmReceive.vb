@@ -8,7 +8,7 @@ Public Class tenEcmReceive
     Private _ShuttingDown As Boolean
 
     Public Event PacketReceived(ByVal Packet As String)
-    Public Event ReceiveError(ByVal packet As String)
+    Public Event ReceiveError(ByVal ErrorMessage As String)
 
     Private aEndPoint As IPEndPoint
     Private aUdpClient As UdpClient
@@ -42,8 +42,7 @@ Public Class tenEcmReceive
     Private Sub Listener()
 
         Dim recievedData As Byte()
-        Dim ErrorMessage As String
-        Dim aEncoding As System.Text.Encoding = System.Text.Encoding.ASCII
+        Dim Message As String
 
         While True
 
@@ -72,8 +71,8 @@ Public Class tenEcmReceive
                         If _ShuttingDown Then Exit Sub    'If we have shut down then leave the thread
 
                         ' ASCII turns any byte above 127 into "?".
-                        ErrorMessage = aEncoding.GetString(recievedData)
-                        AsynOp.Post(AddressOf Me.ReceivedCallback, ErrorMessage)
+                        Message = System.Text.Encoding.ASCII.GetString(recievedData)
+                        AsynOp.Post(AddressOf Me.ReceivedCallback, Message)
 
                     Catch se As SocketException
 
@@ -83,8 +82,8 @@ Public Class tenEcmReceive
                             Exit Sub                               'If we have shut down then leave the thread
                         ElseIf se.SocketErrorCode = System.Net.Sockets.SocketError.TimedOut Then
                         Else
-                            ErrorMessage = "Receive Socket Error= " & se.SocketErrorCode.ToString
-                            AsynOp.Post(AddressOf Me.ErrorCallback, ErrorMessage)
+                            Message = "Receive Socket Error= " & se.SocketErrorCode.ToString
+                            AsynOp.Post(AddressOf Me.ErrorCallback, Message)
                         End If
 
                     Catch ex As Exception
@@ -92,8 +91,8 @@ Public Class tenEcmReceive
                         If _ShuttingDown Then
                             Exit Sub                               'If we have shut down then leave the thread
                         Else
-                            ErrorMessage = "Listener Exception= " & ex.Message
-                            AsynOp.Post(AddressOf Me.ErrorCallback, ErrorMessage)
+                            Message = "Listener Exception= " & ex.Message
+                            AsynOp.Post(AddressOf Me.ErrorCallback, Message)
                         End If
                     End Try
 
@@ -117,8 +116,8 @@ Public Class tenEcmReceive
                     End Try
                     ' Socket errors in setup, such as Bind, are reported, close the client and retry
                     ' the whole setup after 3 seconds.
-                    ErrorMessage = "Listener Socket Error= " & ex2.SocketErrorCode.ToString
-                    AsynOp.Post(AddressOf Me.ErrorCallback, ErrorMessage)
+                    Message = "Listener Socket Error= " & ex2.SocketErrorCode.ToString
+                    AsynOp.Post(AddressOf Me.ErrorCallback, Message)
                     System.Threading.Thread.Sleep(3000)               'lets wait for a bit before we try again
                 End If
 
@@ -131,8 +130,8 @@ Public Class tenEcmReceive
                     If _ShuttingDown Then
                         Exit While
                     Else     'We do not want to post in the Window during shutting down since the control might have been disposed of
-                        ErrorMessage = "Listener Exception trying to Close Conncection= " & ex3.Message
-                        AsynOp.Post(AddressOf Me.ErrorCallback, ErrorMessage)
+                        Message = "Listener Exception trying to Close Conncection= " & ex3.Message
+                        AsynOp.Post(AddressOf Me.ErrorCallback, Message)
                     End If
                 End Try
                 System.Threading.Thread.Sleep(6000)               'lets wait for a bit before we try again
