@@ -27,7 +27,7 @@ Partial Class Form1
         Me.tmrStartup = New System.Windows.Forms.Timer(Me.components)
         Me.ListBox1 = New System.Windows.Forms.ListBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.lblSettingsFile = New System.Windows.Forms.Label
+        Me.lblUdpPort = New System.Windows.Forms.Label
         Me.SuspendLayout()
         '
         'ListBox1
@@ -47,21 +47,21 @@ Partial Class Form1
         Me.Label1.TabIndex = 2
         Me.Label1.Text = "Writing to File:"
         '
-        'lblSettingsFile
+        'lblUdpPort
         '
-        Me.lblSettingsFile.AutoSize = True
-        Me.lblSettingsFile.Location = New System.Drawing.Point(25, 151)
-        Me.lblSettingsFile.Name = "lblSettingsFile"
-        Me.lblSettingsFile.Size = New System.Drawing.Size(102, 13)
-        Me.lblSettingsFile.TabIndex = 3
-        Me.lblSettingsFile.Text = "Settings Located at:"
+        Me.lblUdpPort.AutoSize = True
+        Me.lblUdpPort.Location = New System.Drawing.Point(25, 151)
+        Me.lblUdpPort.Name = "lblUdpPort"
+        Me.lblUdpPort.Size = New System.Drawing.Size(102, 13)
+        Me.lblUdpPort.TabIndex = 3
+        Me.lblUdpPort.Text = "Settings Located at:"
         '
         'Form1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(785, 187)
-        Me.Controls.Add(Me.lblSettingsFile)
+        Me.Controls.Add(Me.lblUdpPort)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.ListBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -77,6 +77,6 @@ Partial Class Form1
     Friend WithEvents tmrStartup As System.Windows.Forms.Timer
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents lblSettingsFile As System.Windows.Forms.Label
+    Friend WithEvents lblUdpPort As System.Windows.Forms.Label
 
 End Class

@@ -63,7 +63,7 @@ Public Class Form1
 
 
         'now setup the UI and file writer
-        lblSettingsFile.Text = "Listening on UDP Port " & Port.ToString
+        lblUdpPort.Text = "Listening on UDP Port " & Port.ToString
 
         'add the trailing \ to the temp directory if it is missing,
         'otherwise the filename would not be inside the directory

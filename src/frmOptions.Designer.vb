@@ -38,7 +38,7 @@ Partial Class frmOptions
         Me.txtFolder = New System.Windows.Forms.TextBox
         Me.txtFilename = New System.Windows.Forms.TextBox
         Me.Label5 = New System.Windows.Forms.Label
-        Me.lbl01 = New System.Windows.Forms.Label
+        Me.lblFilename = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
         Me.chkCombinedCsv = New System.Windows.Forms.CheckBox
         Me.pnlCsvInterval = New System.Windows.Forms.Panel
@@ -158,7 +158,7 @@ Partial Class frmOptions
         Me.Panel1.Controls.Add(Me.txtFolder)
         Me.Panel1.Controls.Add(Me.txtFilename)
         Me.Panel1.Controls.Add(Me.Label5)
-        Me.Panel1.Controls.Add(Me.lbl01)
+        Me.Panel1.Controls.Add(Me.lblFilename)
         Me.Panel1.Location = New System.Drawing.Point(14, 365)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(317, 124)
@@ -197,14 +197,14 @@ Partial Class frmOptions
         Me.Label5.TabIndex = 1
         Me.Label5.Text = "Folder"
         '
-        'lbl01
+        'lblFilename
         '
-        Me.lbl01.AutoSize = True
-        Me.lbl01.Location = New System.Drawing.Point(13, 11)
-        Me.lbl01.Name = "lbl01"
-        Me.lbl01.Size = New System.Drawing.Size(49, 13)
-        Me.lbl01.TabIndex = 0
-        Me.lbl01.Text = "Filename"
+        Me.lblFilename.AutoSize = True
+        Me.lblFilename.Location = New System.Drawing.Point(13, 11)
+        Me.lblFilename.Name = "lblFilename"
+        Me.lblFilename.Size = New System.Drawing.Size(49, 13)
+        Me.lblFilename.TabIndex = 0
+        Me.lblFilename.Text = "Filename"
         '
         'Label4
         '
@@ -389,7 +389,7 @@ Partial Class frmOptions
     Friend WithEvents txtFolder As System.Windows.Forms.TextBox
     Friend WithEvents txtFilename As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents lbl01 As System.Windows.Forms.Label
+    Friend WithEvents lblFilename As System.Windows.Forms.Label
     Friend WithEvents btnSaveLocation As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents chkCombinedCsv As System.Windows.Forms.CheckBox
